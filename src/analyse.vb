@@ -1,0 +1,3 @@
+Public Class analyse
+    Inherits System.Windows.Forms.UserControl
+End Class
