@@ -31,19 +31,20 @@ Public Class RouletteScheibe
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
         For i As Integer = 0 To Kessel.Length - 1
+            Dim Anfang As Single = -90 - Fach / 2 + i * Fach
             Using b As New SolidBrush(Permanzeige.Farbe(Kessel(i)))
-                g.FillPie(b, m.X - r, m.Y - r, 2 * r, 2 * r, -90 - Fach / 2 + i * Fach, Fach)
+                g.FillPie(b, m.X - r, m.Y - r, 2 * r, 2 * r, Anfang, Fach)
             End Using
-            g.DrawPie(Pens.White, m.X - r, m.Y - r, 2 * r, 2 * r, -90 - Fach / 2 + i * Fach, Fach)
+            g.DrawPie(Pens.White, m.X - r, m.Y - r, 2 * r, 2 * r, Anfang, Fach)
         Next
         Dim ri As Single = r * 0.78F
         g.FillEllipse(Brushes.White, m.X - ri, m.Y - ri, 2 * ri, 2 * ri)
         g.DrawEllipse(Pens.Gray, m.X - ri, m.Y - ri, 2 * ri, 2 * ri)
 
+        Dim rz As Single = r * 0.89F
+        Dim ra As Single = r * 0.66F
         For i As Integer = 0 To Kessel.Length - 1
             Dim w As Double = (i * Fach - 90) * Math.PI / 180
-            Dim rz As Single = r * 0.89F
-            Dim ra As Single = r * 0.66F
             g.DrawString(Kessel(i).ToString, Me.Font, Brushes.White, CSng(m.X + rz * Math.Cos(w)), CSng(m.Y + rz * Math.Sin(w)), Mitte)
             g.DrawString(Anzahl(Kessel(i)).ToString, Me.Font, Brushes.Black, CSng(m.X + ra * Math.Cos(w)), CSng(m.Y + ra * Math.Sin(w)), Mitte)
         Next
