@@ -69,6 +69,8 @@ Partial Public Class Form1
             Dim sr As IO.StreamReader = New IO.StreamReader(oResponseStream, enc)
 
             HTML = sr.ReadToEnd()
+            sr.Close()
+            response.Close()
 
         Catch ex As Exception
             MsgBox("Fehler beim Lesen des Permanenuservers")
@@ -133,7 +135,7 @@ Partial Public Class Form1
 
             For anf = 0 To stringsst.Count - 1 Step 1
                 ' Each piece is converted to Integer implicitly. A piece that does not convert
-                ' throws, and the catch then keeps only the numbers added so far, not reversed.
+                ' throws, and the catch then empties the list.
                 Aktpermanenz.Add(stringsst.Item(anf))
             Next
             ' Jetzt noch eiunmalk umgekehrt mit der ältesten Zahl anfangen
@@ -142,6 +144,7 @@ Partial Public Class Form1
 
 
         Catch e
+            Aktpermanenz.Clear()
             Beep()
         End Try
 
