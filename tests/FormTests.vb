@@ -19,7 +19,7 @@ Public Class FormTests
     End Function
 
     <Fact>
-    Public Sub J1_StartShowsTableOneAndToday()
+    Public Sub StartShowsTableOneAndToday()
         Using f As Form1 = Zeige()
             Assert.Equal("CasinoClub-Permanenz-Reader", f.Text)
             Assert.NotNull(f.Icon)
@@ -30,7 +30,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J2_TableSliderShowsTable()
+    Public Sub TableSliderShowsTable()
         Using f As Form1 = Zeige()
             Find(Of TrackBar)(f, "TrackBar1").Value = 42
             Assert.Equal("Table Nr: 42", Find(Of Label)(f, "lbl_tisch").Text)
@@ -38,7 +38,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J3_DaySliderShowsDateDaysBack()
+    Public Sub DaySliderShowsDateDaysBack()
         Using f As Form1 = Zeige()
             Dim tb As TrackBar = Find(Of TrackBar)(f, "TrackBar2")
             tb.Value = 40
@@ -48,7 +48,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J6_HoverOverLogoPanel()
+    Public Sub HoverOverLogoPanel()
         Using f As Form1 = Zeige()
             Dim logo As analyse = Find(Of analyse)(f, "Analyse1")
             Raise(logo, "OnMouseEnter")
@@ -61,7 +61,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J5_CheckboxSwitchesNumbers()
+    Public Sub CheckboxSwitchesNumbers()
         Using f As Form1 = Zeige()
             Dim box As CheckBox = Find(Of CheckBox)(f, "CheckBox1")
             Dim view As Permanzeige = Find(Of Permanzeige)(f, "Permanzeige1")
@@ -102,7 +102,7 @@ Public Class FormTests
     End Function
 
     <Fact>
-    Public Sub J4_LoadAsksForTableAndDayAndShowsOldestFirst()
+    Public Sub LoadAsksForTableAndDayAndShowsOldestFirst()
         Using f As Form1 = Zeige()
             Dim q = Lade(f, "ron=new Array(""5"",""0"",""32"");")
             Assert.Equal("1100007", q("idtable"))
@@ -113,7 +113,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub J4_AnswerWithoutListLeavesViewEmpty()
+    Public Sub AnswerWithoutListLeavesViewEmpty()
         Using f As Form1 = Zeige()
             Lade(f, "keine Daten")
             Assert.Empty(Find(Of Permanzeige)(f, "Permanzeige1").Aktpermanenz)
