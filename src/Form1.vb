@@ -6,7 +6,6 @@ Partial Public Class Form1
 
     Private Sub CalcAktTag()
 
-        AktTag = Now
         ' TrackBar2 counts days back from now, and the time of day is kept. For example, a value
         ' of 3 gives three days before the current moment.
         AktTag = Now.Subtract(New TimeSpan(TrackBar2.Value, 0, 0, 0))
@@ -54,14 +53,11 @@ Partial Public Class Form1
 
     Private Function GetSeite(ByVal URL As String) As String
 
-        Dim strURL As String
         Dim HTML As String
 
         Try
 
-            strURL = URL
-
-            Dim request As Net.HttpWebRequest = Net.WebRequest.Create(strURL)
+            Dim request As Net.HttpWebRequest = Net.WebRequest.Create(URL)
             Dim response As Net.HttpWebResponse = request.GetResponse()
             Dim oResponseStream As IO.Stream = response.GetResponseStream()
             ' Encoding.Default is the system ANSI code page, not UTF-8.
@@ -86,8 +82,8 @@ Partial Public Class Form1
         Dim URL As String = "http://jackpot.bosscasinos.com/logexport/logexport.asp?casino=clb&idtable=11000AAA&namevar=ron&timebegin=STTAG&timeend=ETAG&novaluemax=20000&gmtoffset=-2"
 
         ' Notwendige Variablen definieren
-        Dim ht, s, str1, str2 As String
-        Dim anf, ende, i As Integer
+        Dim ht, s, str1 As String
+        Dim anf, ende As Integer
         Dim e As Exception
         Dim ETag As Date
         Dim Tisch As String
@@ -102,9 +98,8 @@ Partial Public Class Form1
         ht = URL.Replace("AAA", Tisch)
         Stag = AktTag.Date.Year & "-" & AktTag.Month.ToString("00") & "-" & AktTag.Day.ToString("00")
 
-        ETag = AktTag
         ' The end date is the start day plus one, so the query spans exactly one calendar day.
-        ETag = DateAdd(DateInterval.Day, 1, ETag)
+        ETag = DateAdd(DateInterval.Day, 1, AktTag)
 
         str1 = ETag.Year.ToString & "-" & ETag.Month.ToString("00") & "-" & ETag.Day.ToString("00")
 
